@@ -9,6 +9,8 @@ Public Module AppMain
 
     Public Sub Main()
         SetUpDatabase(Path.Combine(Application.StartupPath, "BaseFormExample.db"))
+        ' Mono ends the program on an error in an event handler; show it as .NET does instead.
+        AddHandler Application.ThreadException, Sub(sender, e) If New ThreadExceptionDialog(e.Exception).ShowDialog() = DialogResult.Abort Then Application.Exit()
         Application.Run(New MainForm())
     End Sub
 

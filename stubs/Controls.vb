@@ -9,7 +9,19 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
     Public Class StandardForm
         Inherits Form
+
         Public Property PrimaryBusinessObject As BusinessLayer
+
+        ' Mono doesn't redraw the title bar of a sizable MDI child when its text changes; a frame
+        ' paint message (WM_NCPAINT, whole frame) makes it.
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            MyBase.OnTextChanged(e)
+            If IsMdiChild AndAlso IsHandleCreated Then
+                Dim paintFrame As Message = Message.Create(Handle, &H85, New IntPtr(1), IntPtr.Zero)
+                WndProc(paintFrame)
+            End If
+        End Sub
+
     End Class
 
     Public Class ThemedToolStrip

@@ -159,7 +159,7 @@ Partial Class CustomerOrdersForm
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.lblCustomerName)
         Me.Controls.Add(Me.Label1)
-        Me.ItemNameProperty = "or_pk"
+        Me.ItemNameProperty = "or_ponumber"
         Me.Name = "CustomerOrdersForm"
         Me.NewItemName = "[New Order]"
         Me.NoItemCaption = "[No Order Found]"

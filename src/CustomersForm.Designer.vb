@@ -174,6 +174,7 @@ Partial Class CustomersForm
         Me.Textbox1.BindingField = "cust_pk"
         Me.Textbox1.BusinessObject = Me.CustomersBO1
         Me.Textbox1.BusinessObjectEvaluated = True
+        Me.Textbox1.Enabled = False
         Me.Textbox1.IgnoreManageReadOnlyState = True
         Me.Textbox1.Location = New System.Drawing.Point(71, 14)
         Me.Textbox1.Name = "Textbox1"

@@ -19,6 +19,7 @@ Public Class CustomerTests
         Dim form As CustomersForm = Child(Of CustomersForm)()
         Assert.Equal("[New Customer] - Customers", form.Text)
         Assert.Equal("0", form.Textbox1.Text)
+        Assert.False(form.Textbox1.Enabled, "The key box must take no typing.")
 
         form.Textbox2.Text = "Mary"
         form.Textbox3.Text = "Ann"

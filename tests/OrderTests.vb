@@ -37,7 +37,7 @@ Public Class OrderTests
         orders.Textbox3.Text = "2026-12-14"
         ClickToolbar(orders.MaintenanceFormToolStrip1, "Save")
         Dim first As Integer = orders.OrdersBO1.or_pk
-        Assert.Equal("PO# " & first & " - Orders", orders.Text)
+        Assert.Equal("PO# PO-1 - Orders", orders.Text)
         Using stored As New OrdersBO()
             stored.FillByParentPrimaryKey(customerId)
             Assert.Equal(1, stored.Count)
@@ -52,10 +52,10 @@ Public Class OrderTests
         ClickToolbar(orders.MaintenanceFormToolStrip1, "Save")
         Dim second As Integer = orders.OrdersBO1.or_pk
         ClickToolbar(orders.MaintenanceFormToolStrip1, "Previous")
-        Assert.Equal("PO# " & first & " - Orders", orders.Text)
+        Assert.Equal("PO# PO-1 - Orders", orders.Text)
         Assert.Equal("PO-1", orders.Textbox2.Text)
         ClickToolbar(orders.MaintenanceFormToolStrip1, "Next")
-        Assert.Equal("PO# " & second & " - Orders", orders.Text)
+        Assert.Equal("PO# PO-2 - Orders", orders.Text)
 
         Assert.Equal({String.Format("{0} ({1})", #12/14/2026#, first), String.Format("{0} ({1})", #12/15/2026#, second)},
                      ListTexts(OpenCustomer(customerId).cboCustomerOrders))
@@ -65,19 +65,19 @@ Public Class OrderTests
     Public Sub ViewOrdersShowsTheFirstOrTheChosenOrderInsideTheMainWindow()
         Dim customer As CustomersForm = AddCustomer("Mary", "Smith")
         Dim first As Integer = AddOrder(customer, "PO-1", "2026-12-14")
-        Dim second As Integer = AddOrder(customer, "PO-2", "2026-12-15")
+        AddOrder(customer, "PO-2", "2026-12-15")
         Dim withoutOrders As CustomersForm = AddCustomer("Bob", "Adams")
 
         customer = OpenCustomer(customer.CustomersBO1.cust_pk)
         customer.btnViewOrders.PerformClick()
         Dim orders As CustomerOrdersForm = Child(Of CustomerOrdersForm)()
         Assert.Same(Main, orders.MdiParent)
-        Assert.Equal("PO# " & first & " - Orders", orders.Text)
+        Assert.Equal("PO# PO-1 - Orders", orders.Text)
         Assert.Equal({first.ToString(), "PO-1", #12/14/2026#.ToString()}, {orders.Textbox1.Text, orders.Textbox2.Text, orders.Textbox3.Text})
 
         customer.cboCustomerOrders.SelectedIndex = 1
         customer.btnViewOrders.PerformClick()
-        Assert.Equal("PO# " & second & " - Orders", Child(Of CustomerOrdersForm)().Text)
+        Assert.Equal("PO# PO-2 - Orders", Child(Of CustomerOrdersForm)().Text)
 
         withoutOrders.btnViewOrders.PerformClick()
         Assert.Equal("[No Order Found]", Child(Of CustomerOrdersForm)().Text)

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports MicroFour.StrataFrame.Business
 
 ''' <summary>
-''' The customers business object: one row a customer of the Customers table.
+''' The customers business object: one row for each customer of the Customers table.
 ''' </summary>
 Public Class CustomersBO
     Inherits BusinessLayer

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports MicroFour.StrataFrame.Business
 
 ''' <summary>
-''' The orders business object: one row an order of the Orders table.
+''' The orders business object: one row for each order of the Orders table.
 ''' </summary>
 Public Class OrdersBO
     Inherits BusinessLayer

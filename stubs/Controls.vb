@@ -129,7 +129,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     End Class
 
     ''' <summary>
-    ''' Fills its list each time its business object's current row changes: one item a row of the
+    ''' Fills its list each time its business object's current row changes: one item for each row of the
     ''' business object that PopulationDataSourceSettings names, filled by its MethodToExecute.
     ''' </summary>
     Public Class ComboBox

@@ -30,7 +30,7 @@ Namespace MicroFour.StrataFrame.UI
             Parameters = Enumerable.Range(0, count).Select(Function(index) New ListPopulatingParameter()).ToArray()
         End Sub
 
-        ''' <summary>One a MethodToExecute argument, for the handler to give its value.</summary>
+        ''' <summary>One for each MethodToExecute argument, for the handler to give its value.</summary>
         Public ReadOnly Property Parameters As ListPopulatingParameter()
 
     End Class
